@@ -18,7 +18,6 @@ Namespace ASP
             ' only by the first one constructed.
             If Not __initialized Then
                 __stringResource = Me.ReadStringResource()
-                ' A bound of 5 gives six slots, indices 0 to 5.
                 Dim dependencies(5) As String
                 dependencies(0) = "~/Admin/BookingClientsedit.aspx"
                 dependencies(1) = "~/Admin/ewmenu.ascx"
@@ -30,7 +29,7 @@ Namespace ASP
                 __fileDependencies = Me.GetWrappedFileDependencies(dependencies)
                 __initialized = True
             End If
-            ' The timeout is in seconds, so 30000000 is about 347 days (30000000 / 86400). It is
+            ' The timeout is in seconds, about 347 days. It is
             ' set on every construction, not only the first.
             Me.Server.ScriptTimeout = 30000000
         End Sub
@@ -42,7 +41,7 @@ Namespace ASP
 
         Private Sub __RenderContent(ByVal __w As System.Web.UI.HtmlTextWriter, ByVal parameterContainer As System.Web.UI.Control)
             ' The resource chunks must stay contiguous and in this order: each start is the
-            ' previous start plus its length (858 + 1115 = 1973, 1973 + 463 = 2436).
+            ' previous start plus its length.
             Me.WriteUTF8ResourceString(__w, 0, 858, True)
             ' The error message is JavaScript-encoded because it is written inside a script
             ' string.
